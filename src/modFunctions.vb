@@ -2,7 +2,7 @@ Module modFunctions
 
     ''' <summary>
     ''' Indexes are table 0 to 6, row 0 to 14 and column 0 to 2. Column 1 holds x and column 2 holds
-    ''' y. getTablaVal reads only rows 1 to 13 and columns 1 and 2.
+    ''' y. getTablaVal reads only rows 1 to 14 and columns 1 and 2.
     ''' </summary>
     Public ConstTables(6, 14, 2) As Double
     Public ConstTablesR(6, 13, 2) As Double
@@ -108,33 +108,34 @@ Module modFunctions
             If Not IsNumeric(.txtTensNeutPrim.Text) Then Return CInt(tmp) Else Evar = CDbl(.txtTensNeutPrim.Text)
             .txtTensSec.Text = .txtTensSec.Text.Replace(".", ",")
             ' An empty optional box becomes "0" so it reads as zero instead of failing. D, Evar
-            ' and J get no such default, so an empty box there returns a code.
+            ' and J get no such default, so an empty box there returns a code. A reactor (A = 3)
+            ' does not check the optional boxes, and one that is not numeric reads as 0.
             If .txtTensSec.Text.Length = 0 Then .txtTensSec.Text = "0"
             tmp = 2
-            If Not IsNumeric(.txtTensSec.Text) And A <> 3 Then Return CInt(tmp) Else F = CDbl(.txtTensSec.Text)
+            If Not IsNumeric(.txtTensSec.Text) And A <> 3 Then Return CInt(tmp) Else F = If(IsNumeric(.txtTensSec.Text), CDbl(.txtTensSec.Text), 0)
             .txtTensNeutSec.Text = .txtTensNeutSec.Text.Replace(".", ",")
             If .txtTensNeutSec.Text.Length = 0 Then .txtTensNeutSec.Text = "0"
             tmp = 3
-            If Not IsNumeric(.txtTensNeutSec.Text) And A <> 3 Then Return CInt(tmp) Else G = CDbl(.txtTensNeutSec.Text)
+            If Not IsNumeric(.txtTensNeutSec.Text) And A <> 3 Then Return CInt(tmp) Else G = If(IsNumeric(.txtTensNeutSec.Text), CDbl(.txtTensNeutSec.Text), 0)
             .txtTensTerc.Text = .txtTensTerc.Text.Replace(".", ",")
             If .txtTensTerc.Text.Length = 0 Then .txtTensTerc.Text = "0"
             tmp = 4
-            If Not IsNumeric(.txtTensTerc.Text) And A <> 3 Then Return CInt(tmp) Else H = CDbl(.txtTensTerc.Text)
+            If Not IsNumeric(.txtTensTerc.Text) And A <> 3 Then Return CInt(tmp) Else H = If(IsNumeric(.txtTensTerc.Text), CDbl(.txtTensTerc.Text), 0)
             .txtTensNeutTerc.Text = .txtTensNeutTerc.Text.Replace(".", ",")
             If .txtTensNeutTerc.Text.Length = 0 Then .txtTensNeutTerc.Text = "0"
             tmp = 5
-            If Not IsNumeric(.txtTensNeutTerc.Text) And A <> 3 Then Return CInt(tmp) Else I = CDbl(.txtTensNeutTerc.Text)
+            If Not IsNumeric(.txtTensNeutTerc.Text) And A <> 3 Then Return CInt(tmp) Else I = If(IsNumeric(.txtTensNeutTerc.Text), CDbl(.txtTensNeutTerc.Text), 0)
             .txtONANprim.Text = .txtONANprim.Text.Replace(".", ",")
             tmp = 6
             If Not IsNumeric(.txtONANprim.Text) Then Return CInt(tmp) Else J = CDbl(.txtONANprim.Text)
             .txtONANsec.Text = .txtONANsec.Text.Replace(".", ",")
             If .txtONANsec.Text.Length = 0 Then .txtONANsec.Text = "0"
             tmp = 7
-            If Not IsNumeric(.txtONANsec.Text) And A <> 3 Then Return CInt(tmp) Else K = CDbl(.txtONANsec.Text)
+            If Not IsNumeric(.txtONANsec.Text) And A <> 3 Then Return CInt(tmp) Else K = If(IsNumeric(.txtONANsec.Text), CDbl(.txtONANsec.Text), 0)
             .txtONANterc.Text = .txtONANterc.Text.Replace(".", ",")
             If .txtONANterc.Text.Length = 0 Then .txtONANterc.Text = "0"
             tmp = 8
-            If Not IsNumeric(.txtONANterc.Text) And A <> 3 Then Return CInt(tmp) Else L = CDbl(.txtONANterc.Text)
+            If Not IsNumeric(.txtONANterc.Text) And A <> 3 Then Return CInt(tmp) Else L = If(IsNumeric(.txtONANterc.Text), CDbl(.txtONANterc.Text), 0)
 
             tmp = 9
             ' M counts from 1, so a SelectedIndex of 0 gives 1, which Recargo treats as no cooling
@@ -145,13 +146,13 @@ Module modFunctions
     End Function
 
     ''' <summary>
-    ''' Reads the curve of one table from rows 1 to 13. The table must be 0 to 6, so the -1 from
+    ''' Reads the curve of one table from rows 1 to 14. The table must be 0 to 6, so the -1 from
     ''' getTabla must be caught before calling. The x values must rise strictly, because the first
     ''' Case that matches picks the segment and equal x values would divide by zero.
     ''' </summary>
     Function getTablaVal(ByVal table As Integer, ByVal val As Double) As Double
-        Dim datx(13) As Double, daty(13) As Double
-        For I As Integer = 1 To 13
+        Dim datx(14) As Double, daty(14) As Double
+        For I As Integer = 1 To 14
             datx(I) = ConstTables(table, I, 1)
             daty(I) = ConstTables(table, I, 2)
         Next
@@ -187,6 +188,8 @@ Module modFunctions
                 Dim I As Integer = 12 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
             Case Is <= datx(13)
                 Dim I As Integer = 13 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+            Case Is <= datx(14)
+                Dim I As Integer = 14 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
             ' Rows past the last filled one are still 0. A positive val above the last real x
             ' fails every later test and ends up here, so off the top of the curve also gives 0.
             Case Else
@@ -237,7 +240,7 @@ Module modFunctions
 
     ''' <summary>
     ''' This must run before any getTablaVal call. Until then every entry is 0, and every positive
-    ''' val returns 0. Tables with fewer than 13 rows end where their filled rows stop, because the
+    ''' val returns 0. Tables with fewer than 14 rows end where their filled rows stop, because the
     ''' remaining rows stay 0.
     ''' </summary>
     Sub fillConstTables()

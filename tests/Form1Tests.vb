@@ -71,6 +71,7 @@ Public Class Form1Tests
     <Theory>
     <InlineData(0, 1, "220|145|110|110|||100|100|", 0, 0, "$1.502.375")>
     <InlineData(0, 0, "44|44|23|23|||10|10|", 0, 0, "$204.763")>
+    <InlineData(0, 0, "100|100|||||100|20|", 0, 0, "$1.084.590")>
     <InlineData(1, 1, "220|145|110|110|||100|100|20", 1, 1, "$1.430.217")>
     <InlineData(2, 0, "220|145|||||30||", 0, 0, "$683.166")>
     Sub Calcular_PricesTransformerAutotransformerAndReactor(ByVal tipo As Integer, ByVal fases As Integer, ByVal valores As String, ByVal refrig As Integer, ByVal ctbc As Integer, ByVal precio As String)
@@ -169,6 +170,11 @@ Public Class Form1Tests
         Assert.Equal(9, fillvars(frm))
         Assert.Equal("0", frm.txtTensSec.Text)
         Assert.Equal(12.5, J)
+        frm.cmbTipoTransfo.SelectedIndex = 2
+        frm.txtTensPrim.Text = "220" : frm.txtTensNeutPrim.Text = "145" : frm.txtONANprim.Text = "30"
+        frm.txtTensSec.Text = ","
+        Assert.Equal(9, fillvars(frm))
+        Assert.Equal(0, F)
     End Sub
 
     <Theory>
