@@ -103,45 +103,35 @@ Module modFunctions
             ' was not numeric.
             If Not IsNumeric(.txtTensPrim.Text) Then Exit Function Else D = CDbl(.txtTensPrim.Text)
             .txtTensNeutPrim.Text = .txtTensNeutPrim.Text.Replace(".", ",")
-            ' This local tmp hides the module's Double tmp.
-            Dim tmp As Long = 1
-            If Not IsNumeric(.txtTensNeutPrim.Text) Then Return CInt(tmp) Else Evar = CDbl(.txtTensNeutPrim.Text)
+            If Not IsNumeric(.txtTensNeutPrim.Text) Then Return 1 Else Evar = CDbl(.txtTensNeutPrim.Text)
             .txtTensSec.Text = .txtTensSec.Text.Replace(".", ",")
             ' An empty optional box becomes "0" so it reads as zero instead of failing. D, Evar
             ' and J get no such default, so an empty box there returns a code. A reactor (A = 3)
             ' does not check the optional boxes, and one that is not numeric reads as 0.
             If .txtTensSec.Text.Length = 0 Then .txtTensSec.Text = "0"
-            tmp = 2
-            If Not IsNumeric(.txtTensSec.Text) And A <> 3 Then Return CInt(tmp) Else F = If(IsNumeric(.txtTensSec.Text), CDbl(.txtTensSec.Text), 0)
+            If Not IsNumeric(.txtTensSec.Text) And A <> 3 Then Return 2 Else F = If(IsNumeric(.txtTensSec.Text), CDbl(.txtTensSec.Text), 0)
             .txtTensNeutSec.Text = .txtTensNeutSec.Text.Replace(".", ",")
             If .txtTensNeutSec.Text.Length = 0 Then .txtTensNeutSec.Text = "0"
-            tmp = 3
-            If Not IsNumeric(.txtTensNeutSec.Text) And A <> 3 Then Return CInt(tmp) Else G = If(IsNumeric(.txtTensNeutSec.Text), CDbl(.txtTensNeutSec.Text), 0)
+            If Not IsNumeric(.txtTensNeutSec.Text) And A <> 3 Then Return 3 Else G = If(IsNumeric(.txtTensNeutSec.Text), CDbl(.txtTensNeutSec.Text), 0)
             .txtTensTerc.Text = .txtTensTerc.Text.Replace(".", ",")
             If .txtTensTerc.Text.Length = 0 Then .txtTensTerc.Text = "0"
-            tmp = 4
-            If Not IsNumeric(.txtTensTerc.Text) And A <> 3 Then Return CInt(tmp) Else H = If(IsNumeric(.txtTensTerc.Text), CDbl(.txtTensTerc.Text), 0)
+            If Not IsNumeric(.txtTensTerc.Text) And A <> 3 Then Return 4 Else H = If(IsNumeric(.txtTensTerc.Text), CDbl(.txtTensTerc.Text), 0)
             .txtTensNeutTerc.Text = .txtTensNeutTerc.Text.Replace(".", ",")
             If .txtTensNeutTerc.Text.Length = 0 Then .txtTensNeutTerc.Text = "0"
-            tmp = 5
-            If Not IsNumeric(.txtTensNeutTerc.Text) And A <> 3 Then Return CInt(tmp) Else I = If(IsNumeric(.txtTensNeutTerc.Text), CDbl(.txtTensNeutTerc.Text), 0)
+            If Not IsNumeric(.txtTensNeutTerc.Text) And A <> 3 Then Return 5 Else I = If(IsNumeric(.txtTensNeutTerc.Text), CDbl(.txtTensNeutTerc.Text), 0)
             .txtONANprim.Text = .txtONANprim.Text.Replace(".", ",")
-            tmp = 6
-            If Not IsNumeric(.txtONANprim.Text) Then Return CInt(tmp) Else J = CDbl(.txtONANprim.Text)
+            If Not IsNumeric(.txtONANprim.Text) Then Return 6 Else J = CDbl(.txtONANprim.Text)
             .txtONANsec.Text = .txtONANsec.Text.Replace(".", ",")
             If .txtONANsec.Text.Length = 0 Then .txtONANsec.Text = "0"
-            tmp = 7
-            If Not IsNumeric(.txtONANsec.Text) And A <> 3 Then Return CInt(tmp) Else K = If(IsNumeric(.txtONANsec.Text), CDbl(.txtONANsec.Text), 0)
+            If Not IsNumeric(.txtONANsec.Text) And A <> 3 Then Return 7 Else K = If(IsNumeric(.txtONANsec.Text), CDbl(.txtONANsec.Text), 0)
             .txtONANterc.Text = .txtONANterc.Text.Replace(".", ",")
             If .txtONANterc.Text.Length = 0 Then .txtONANterc.Text = "0"
-            tmp = 8
-            If Not IsNumeric(.txtONANterc.Text) And A <> 3 Then Return CInt(tmp) Else L = If(IsNumeric(.txtONANterc.Text), CDbl(.txtONANterc.Text), 0)
+            If Not IsNumeric(.txtONANterc.Text) And A <> 3 Then Return 8 Else L = If(IsNumeric(.txtONANterc.Text), CDbl(.txtONANterc.Text), 0)
 
-            tmp = 9
             ' M counts from 1, so a SelectedIndex of 0 gives 1, which Recargo treats as no cooling
             ' surcharge.
             M = .cmbTipoRefrig.SelectedIndex + 1
-            Return CInt(tmp)
+            Return 9
         End With
     End Function
 
