@@ -171,15 +171,15 @@ Module modFunctions
             Case Is <= datx(9)
                 Return ((-(datx(8) - val) / (datx(8) - datx(9))) * (daty(8) - daty(9)) + daty(8))
             Case Is <= datx(10)
-                Dim I As Integer = 10 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(9) - val) / (datx(9) - datx(10))) * (daty(9) - daty(10)) + daty(9))
             Case Is <= datx(11)
-                Dim I As Integer = 11 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(10) - val) / (datx(10) - datx(11))) * (daty(10) - daty(11)) + daty(10))
             Case Is <= datx(12)
-                Dim I As Integer = 12 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(11) - val) / (datx(11) - datx(12))) * (daty(11) - daty(12)) + daty(11))
             Case Is <= datx(13)
-                Dim I As Integer = 13 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(12) - val) / (datx(12) - datx(13))) * (daty(12) - daty(13)) + daty(12))
             Case Is <= datx(14)
-                Dim I As Integer = 14 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(13) - val) / (datx(13) - datx(14))) * (daty(13) - daty(14)) + daty(13))
             ' Rows past the last filled one are still 0. A positive val above the last real x
             ' fails every later test and ends up here, so off the top of the curve also gives 0.
             Case Else
@@ -216,13 +216,13 @@ Module modFunctions
             Case Is <= datx(9)
                 Return ((-(datx(8) - val) / (datx(8) - datx(9))) * (daty(8) - daty(9)) + daty(8))
             Case Is <= datx(10)
-                Dim I As Integer = 10 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(9) - val) / (datx(9) - datx(10))) * (daty(9) - daty(10)) + daty(9))
             Case Is <= datx(11)
-                Dim I As Integer = 11 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(10) - val) / (datx(10) - datx(11))) * (daty(10) - daty(11)) + daty(10))
             Case Is <= datx(12)
-                Dim I As Integer = 12 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(11) - val) / (datx(11) - datx(12))) * (daty(11) - daty(12)) + daty(11))
             Case Is <= datx(13)
-                Dim I As Integer = 13 : Return ((-(datx(I - 1) - val) / (datx(I - 1) - datx(I))) * (daty(I - 1) - daty(I)) + daty(I - 1))
+                Return ((-(datx(12) - val) / (datx(12) - datx(13))) * (daty(12) - daty(13)) + daty(12))
             Case Else
                 Return 0
         End Select
