@@ -7,14 +7,14 @@ Public Class Form1
         Dim Precio, PrecioI As Double
         Dim errormessage As String
         Dim error_in As String = "Valor erróneo para " & vbNewLine
-        Dim apolo_i As Double
+        Dim valorTabla As Double
 
         ' fillvars returns 9 when every field parsed; any other value is the tag number (0 to 8)
         ' of the first bad field, mapped to its label below.
-        Dim apolo As Double = fillvars(Me)
+        Dim codigoCampo As Double = fillvars(Me)
 
-        If apolo <> 9 Then 'Error en input
-            Select Case apolo 'fillvars reporta TAG number para campo mal llenado.
+        If codigoCampo <> 9 Then 'Error en input
+            Select Case codigoCampo 'fillvars reporta TAG number para campo mal llenado.
                 Case 0 : errormessage = error_in & lblTensPrim.Text
                 Case 1 : errormessage = error_in & lblTensNeutPrim.Text
                 Case 2 : errormessage = error_in & lblTensSec.Text
@@ -31,9 +31,9 @@ Public Class Form1
 
         If CheckValues(Me) = False Then Exit Sub
 
-        Dim apolo1 As Integer = getTabla(D)
+        Dim tabla As Integer = getTabla(D)
 
-        If apolo1 = -1 Then
+        If tabla = -1 Then
             MsgBox("Tensión primaria fuera de rango", , "Error en ingreso de datos")
             Exit Sub
         End If
@@ -42,46 +42,46 @@ Public Class Form1
         If A = 1 And B = 3 Then ' Trafo - Monofásico
             ' Half the sum of J, K and L. For example, J=10, K=10, L=4 gives 12.
             PrecioI = (J + K + L) / 2
-            apolo_i = getTablaVal(apolo1, PrecioI)
+            valorTabla = getTablaVal(tabla, PrecioI)
             ' Jumping here skips every later step, so Precio is still 0 and the price box shows
             ' zero.
-            If apolo_i = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
+            If valorTabla = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
         ElseIf A = 1 And B = 1 Then ' Trafo Trifásico o Banco Monofásico
             ' Three times the single-phase figure. The same inputs give 36.
             PrecioI = 3 * (J + K + L) / 2 ' Potencia es la potencia unitaria del tipo ONAN
-            apolo_i = getTablaVal(apolo1, PrecioI)
-            If apolo_i = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
+            valorTabla = getTablaVal(tabla, PrecioI)
+            If valorTabla = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
         ElseIf A = 2 And B = 3 Then ' Autotrafo - Monofásico
             ' Tables 0 and 1 from getTabla are not priced for this equipment type.
-            If apolo1 = 1 Or apolo1 = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
+            If tabla = 1 Or tabla = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
             ' J+K is scaled by (D-F)/D before L is added. For example, D=220, F=110, J=K=100, L=20
             ' gives (0.5*200+20)/2 = 60.
             PrecioI = ((D - F) / D * (J + K) + L) / 2
-            apolo_i = getTablaVal(apolo1, PrecioI)
-            If apolo_i = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
+            valorTabla = getTablaVal(tabla, PrecioI)
+            If valorTabla = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
         ElseIf A = 2 And B = 1 Then ' Autotrafo - Trifásico o Banco
-            If apolo1 = 1 Or apolo1 = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
+            If tabla = 1 Or tabla = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
             PrecioI = 3 * ((D - F) / D * (J + K) + L) / 2 ' Potencia Unitaria
-            apolo_i = getTablaVal(apolo1, PrecioI)
-            If apolo_i = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
+            valorTabla = getTablaVal(tabla, PrecioI)
+            If valorTabla = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
         ElseIf A = 3 And B = 3 Then ' Reactor - Monofásico
-            If apolo1 = 1 Or apolo1 = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
+            If tabla = 1 Or tabla = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
             PrecioI = J ' Reactor Monofásico
-            apolo_i = getTablaValR(apolo1, PrecioI)
-            If apolo_i = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
+            valorTabla = getTablaValR(tabla, PrecioI)
+            If valorTabla = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
         ElseIf A = 3 And B = 1 Then ' Reactor Trifásico o Banco de reactores
-            If apolo1 = 1 Or apolo1 = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
+            If tabla = 1 Or tabla = 0 Then MsgBox("Error - Programa no calcula este tipo de equipo", , "Error") : GoTo MostrarPrecio
             PrecioI = 3 * J ' Reactor Unitario
-            apolo_i = getTablaValR(apolo1, PrecioI)
-            If apolo_i = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
+            valorTabla = getTablaValR(tabla, PrecioI)
+            If valorTabla = 0 Then MsgBox("Error - Fuera de rango de potencias", , "Error") : GoTo MostrarPrecio
         End If
 
         If B = 1 Then
             ' For B=1 the table value is taken per third and raised 30%. For example, PrecioI=36
-            ' and apolo_i=5 give 36*5/3*1.3 = 78.
-            Precio = PrecioI * apolo_i / 3 * 1.3
+            ' and valorTabla=5 give 36*5/3*1.3 = 78.
+            Precio = PrecioI * valorTabla / 3 * 1.3
         Else
-            Precio = PrecioI * apolo_i
+            Precio = PrecioI * valorTabla
         End If
 
 
